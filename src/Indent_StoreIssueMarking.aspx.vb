@@ -121,7 +121,7 @@ Public Class Indent_StoreIssueMarking
         End Try
     End Sub
     Protected Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
-        _DtList.Clear()
+        _DtList.Reset()
         FillRepeater()
     End Sub
 End Class
