@@ -13,6 +13,10 @@ Public Class SignIn
     End Property
 
     Public Sub ProcessRequest(ByVal context As HttpContext) Implements IHttpHandler.ProcessRequest
+        If Len(context.Request.QueryString("UserId")) = 0 Then
+            context.Response.Write("Sign-in stand-in: give UserId, OutletCode, PHCode and HoCode in the query string.")
+            Return
+        End If
         For Each sKey As String In New String() {"UserId", "OutletCode", "PHCode", "HoCode"}
             context.Session(sKey) = context.Request.QueryString(sKey)
         Next
