@@ -92,9 +92,9 @@ Public Class Indent_StoreIssueMarking
                     Session("HoName") = Session("HoCode")
                 End If
             End If
+            ' Only on the first load; a postback keeps the list from view state until BtnSave_Click reads it again.
+            FillRepeater()
         End If
-        ' Outside the IsPostBack check, so the list is rebuilt on every load, postbacks included.
-        FillRepeater()
     End Sub
     Private Sub FillRepeater()
         Try
@@ -121,7 +121,7 @@ Public Class Indent_StoreIssueMarking
         End Try
     End Sub
     Protected Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
-        _DtList.Reset()
+        _DtList.Clear()
         FillRepeater()
     End Sub
 End Class
