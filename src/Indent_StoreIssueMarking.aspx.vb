@@ -49,17 +49,13 @@ Public Class Indent_StoreIssueMarking
             ' If Module is also CD or PB, its heading script is registered after this one.
             If Len(Request("Calfrom")) > 0 Then
                 If Request("Calfrom") = "TH" Then
-                    Dim objGenFun As GenFunction
-                    objGenFun = New GenFunction
-                    objGenFun.RunScript(Me, "$('#spHead').text('Item Issue Marking ');", True)
+                    _genfun.RunScript(Me, "$('#spHead').text('Item Issue Marking ');", True)
                 End If
             End If
 
             If Len(Request("Module")) > 0 Then
                 If Request("Module") = "CD" Then
-                    Dim objGenFun As GenFunction
-                    objGenFun = New GenFunction
-                    objGenFun.RunScript(Me, "$('#spHead').text('Store Issue Marking ');", True)
+                    _genfun.RunScript(Me, "$('#spHead').text('Store Issue Marking ');", True)
 
                     Dim sOutletCode As String = ""
                     sOutletCode = Session("OutletCode")
@@ -84,9 +80,7 @@ Public Class Indent_StoreIssueMarking
             If Len(Request("Module")) > 0 Then
 
                 If Request("Module") = "PB" Then
-                    Dim objGenFun As GenFunction
-                    objGenFun = New GenFunction
-                    objGenFun.RunScript(Me, "$('#spHead').text('Store Issue Marking ');", True)
+                    _genfun.RunScript(Me, "$('#spHead').text('Store Issue Marking ');", True)
 
                     Session("IndentOutletCode") = Session("PHCode")
                     Session("HoName") = Session("HoCode")
@@ -116,7 +110,6 @@ Public Class Indent_StoreIssueMarking
             RptItemDetails.DataSource = _DtList
             RptItemDetails.DataBind()
         Catch ex As Exception
-            Dim _genfun As New GenFunction()
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod.Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
