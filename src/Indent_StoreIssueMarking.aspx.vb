@@ -38,7 +38,7 @@ Public Class Indent_StoreIssueMarking
 
         ' The key mixes the current second with a random number so that a second message in the
         ' same request gets its own key and is not dropped as a duplicate registration.
-        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType, DateTime.Now.ToString("yyyyMMddHHmmss").ToString & Rnd(500), _Script, True)
+        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType, DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(500), _Script, True)
     End Sub
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -57,8 +57,6 @@ Public Class Indent_StoreIssueMarking
                 If Request("Module") = "CD" Then
                     _genfun.RunScript(Me, "$('#spHead').text('Store Issue Marking ');", True)
 
-                    Dim sOutletCode As String = ""
-                    sOutletCode = Session("OutletCode")
                     ' FillRepeater lists issues for IndentOutletCode, so each module sets it: CD
                     ' from OutletCode, PB from PHCode. Any other module keeps the value already in
                     ' session.
